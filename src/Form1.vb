@@ -30,6 +30,15 @@ Public Class Form1
 	''' True only while an Auto Learn sweep runs. OnComm scores events only then.
 	''' </summary>
 	Dim autolearn As Boolean = False
+	''' <summary>
+	''' Comm(i) is True when COM(i + 1) opened at start.
+	''' </summary>
+	Dim Comm(7) As Boolean
+	''' <summary>
+	''' The names of control codes 0 to 31, then 127, as written between angle brackets.
+	''' </summary>
+	Dim ControlNames() As String = {"NUL", "SOH", "STX", "ETX", "EOT", "ENQ", "ACK", "BEL", "BS", "HT", "LF", "VT", "FF", "CR", "SO", "SI", _
+		"DLE", "DC1", "DC2", "DC3", "DC4", "NAK", "SYN", "ETB", "CAN", "EM", "SUB", "ESC", "FS", "GS", "RS", "US", "DEL"}
 
 	Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		Me.Text = "Valvinor Data Stream Viewer"
@@ -492,6 +501,60 @@ Public Class Form1
 			End If
 		End If
 		Return True
+	End Function
+
+	''' <summary>
+	''' Turns each control code written as its name, e.g. <CR>, into that character. Anything
+	''' else, a "<" that starts no name included, stays as typed.
+	''' </summary>
+	Function convert_from_ASCII(ByVal text As String) As String
+		Dim result As New System.Text.StringBuilder
+		Dim i, j, code As Integer
+		i = 0
+		Do While i < text.Length
+			j = text.IndexOf(">", i)
+			code = -1
+			If text.Chars(i) = "<" And j > i Then code = Array.IndexOf(ControlNames, text.Substring(i + 1, j - i - 1))
+			If code < 0 Then
+				result.Append(text.Chars(i))
+				i += 1
+			Else
+				If code = 32 Then code = 127
+				result.Append(ChrW(code))
+				i = j + 1
+			End If
+		Loop
+		Return result.ToString()
+	End Function
+
+	''' <summary>
+	''' Shows each control code as its name between angle brackets, e.g. <CR>.
+	''' </summary>
+	Function convert_to_ASCII(ByVal data As String) As String
+		Dim result As New System.Text.StringBuilder
+		Dim c As Char
+		For Each c In data
+			If AscW(c) < 32 Then
+				result.Append("<" & ControlNames(AscW(c)) & ">")
+			ElseIf AscW(c) = 127 Then
+				result.Append("<DEL>")
+			Else
+				result.Append(c)
+			End If
+		Next
+		Return result.ToString()
+	End Function
+
+	''' <summary>
+	''' Each character's code in decimal, separated by single spaces.
+	''' </summary>
+	Function convert_to_Dec(ByVal data As String) As String
+		Dim codes(data.Length - 1) As String
+		Dim i As Integer
+		For i = 0 To data.Length - 1
+			codes(i) = CStr(AscW(data.Chars(i)))
+		Next
+		Return String.Join(" ", codes)
 	End Function
 
 	Function initialize_port() As Boolean
