@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Drives Form1 as a user does: starts it in a folder of its own, pumps its message loop,
 ''' presses toolbar buttons and answers the modal windows it opens.
@@ -7,10 +5,14 @@ Imports System.Reflection
 Module Ui
 	Private replies As Timer
 
-	''' <summary>Starts Form1 with the current folder set to dir, a new empty folder by default.</summary>
+	''' <summary>
+	''' Starts Form1 with the current folder set to dir, a new empty folder by default. A window
+	''' that asks is closed unless the test answers it.
+	''' </summary>
 	Function Start(Optional ByVal dir As String = Nothing) As Tester1.Form1
 		If dir Is Nothing Then dir = NewFolder()
 		Environment.CurrentDirectory = dir
+		Answer(Sub(d) d.Close())
 		Dim f As New Tester1.Form1
 		f.Show()
 		Pump(50)
@@ -43,14 +45,14 @@ Module Ui
 	Sub Press(ByVal f As Tester1.Form1, ByVal text As String)
 		For Each b As ToolBarButton In f.ToolBar1.Buttons
 			If b.Text.Replace("&", "") = text Then
-				GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.ToolBar1, New Object() {New ToolBarButtonClickEventArgs(b)})
+				GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.ToolBar1, New Object() {New ToolBarButtonClickEventArgs(b)})
 			End If
 		Next
 	End Sub
 
 	''' <summary>The port Form1 drives.</summary>
 	Function Port(ByVal f As Tester1.Form1) As DBComm.RS232
-		Return CType(GetType(Tester1.Form1).GetProperty("_rs232", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f, Nothing), DBComm.RS232)
+		Return CType(GetType(Tester1.Form1).GetProperty("_rs232", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f, Nothing), DBComm.RS232)
 	End Function
 
 	''' <summary>Each modal window that opens from now on is handed to reply.</summary>
