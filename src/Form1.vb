@@ -75,9 +75,9 @@ Public Class Form1
 			ComboBox7.SelectedIndex = CInt(LineInput(1))
 		Catch ex As Exception
 			' Any failure, such as a missing file, a short file or an index out of range, resets
-			' all six. Indexes 2, 1, 2, 0, 1 give 1200 baud, 8 data bits, no parity, Custom and
-			' 0.5 s.
-			ComboBox1.SelectedIndex = 0
+			' all six, the port only when one is listed. Indexes 2, 1, 2, 0, 1 give 1200 baud,
+			' 8 data bits, no parity, Custom and 0.5 s.
+			If ComboBox1.Items.Count > 0 Then ComboBox1.SelectedIndex = 0
 			ComboBox2.SelectedIndex = 2
 			ComboBox3.SelectedIndex = 1
 			ComboBox4.SelectedIndex = 2
@@ -118,6 +118,11 @@ Public Class Form1
 	End Sub
 
 	Private Sub MenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
+		' No port is listed, or another program has taken it since start.
+		If ComboBox1.Text = "" OrElse Not IsPortAvailable(CInt(Mid(ComboBox1.Text, 4))) Then
+			MessageBox.Show("Unable to open comm port")
+			Exit Sub
+		End If
 		MenuItem12.Enabled = True ' Enable the Autolearn option
 		sbr.Panels(0).Text = ComboBox1.Text
 		sbr.Panels(1).Text = ComboBox2.Text & " - " & ComboBox3.Text & " - " & ComboBox4.Text
@@ -315,6 +320,8 @@ Public Class Form1
 
 
 		Catch ex As Exception
+			' Sending stops, so a port that keeps failing shows one message, not one a tick.
+			Timer1.Enabled = False
 			MessageBox.Show("Unable to write to comm port")
 			Exit Sub
 		End Try

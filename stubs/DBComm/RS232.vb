@@ -1,6 +1,7 @@
 ' Stand-in for the DBComm serial library and the serial port it drives. Neither can be had here:
-' the library is outside code and no machine here has a serial port. Every port opens and acts
-' as if a loopback plug were fitted, so the bytes written come back as received data.
+' the library is outside code and no machine here has a serial port. Every port that no other
+' RS232 holds open opens and acts as if a loopback plug were fitted, so the bytes written come
+' back as received data.
 
 Public Class CommEventArgs
 	Inherits System.EventArgs
@@ -65,14 +66,26 @@ Public Class RS232
 	Public Property ReceiveThreshold As Integer
 
 	Private _open As Boolean
+	Private _openPort As Integer
 	Private ReadOnly _waiting As New System.Text.StringBuilder
+	''' <summary>The ports held open, as a port is held by one user at a time.</summary>
+	Private Shared ReadOnly Held As New System.Collections.Generic.HashSet(Of Integer)
 
-	''' <summary>True opens port COM(CommPort); False closes it and drops what waits.</summary>
+	''' <summary>
+	''' True opens port COM(CommPort), which fails while another RS232 holds it; False closes it
+	''' and drops what waits.
+	''' </summary>
 	Public Property PortOpen() As Boolean
 		Get
 			Return _open
 		End Get
 		Set(ByVal value As Boolean)
+			If value And Not _open Then
+				If Not Held.Add(CommPort) Then Throw New System.InvalidOperationException("COM" & CommPort & " is in use")
+				_openPort = CommPort
+			ElseIf _open And Not value Then
+				Held.Remove(_openPort)
+			End If
 			_open = value
 			If Not value Then _waiting.Length = 0
 		End Set
