@@ -338,8 +338,8 @@ Public Class Form1
 		oForm.Size = New System.Drawing.Size(415, 350)
 		oTextBox.Size = New System.Drawing.Size(410, 320)
 		oTextBox.Multiline = True
-		' 15 is Top, Bottom, Left and Right (1 + 2 + 4 + 8), so the box resizes with the window.
-		oTextBox.Anchor = 15
+		' The box resizes with the window.
+		oTextBox.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
 		oTextBox.ScrollBars = ScrollBars.None
 		Try
 			' Resolved against the current directory at click time. On failure the window still
@@ -400,7 +400,7 @@ Public Class Form1
 		oForm.Size = New System.Drawing.Size(455, 480)
 		oTextBox.Size = New System.Drawing.Size(450, 450)
 		oTextBox.Multiline = True
-		oTextBox.Anchor = 15
+		oTextBox.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
 		oTextBox.ScrollBars = ScrollBars.Both
 
 		OpenFileDialog1.Filter = "Text File (*.TXT)|*.TXT"
@@ -599,7 +599,7 @@ Public Class Form1
 		oForm.Size = New System.Drawing.Size(415, 350)
 		oTextBox.Size = New System.Drawing.Size(410, 320)
 		oTextBox.Multiline = True
-		oTextBox.Anchor = 15
+		oTextBox.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
 		oTextBox.ScrollBars = ScrollBars.None
 		Try
 			FileOpen(1, CurDir() & "\helpfile.mtxt", OpenMode.Input)
