@@ -51,7 +51,7 @@ Public Class Form1
 		Dim i As Integer
 		' Probes COM1 to COM8. Comm(i) holds the result for COM(i + 1).
 		For i = 0 To 7
-			Comm(i) = (IsPortAvailable(i + 1))
+			Comm(i) = IsPortAvailable(i + 1)
 		Next
 
 		' Only ports that opened are listed, so a saved index is a position in this list, not a
@@ -316,7 +316,7 @@ Public Class Form1
 
 		Try
 			' Encoding.ASCII turns any character above 127 into "?".
-			If DataStream <> "" Then _rs232.Output(System.Text.Encoding.ASCII.GetBytes((DataStream)))
+			If DataStream <> "" Then _rs232.Output(System.Text.Encoding.ASCII.GetBytes(DataStream))
 
 
 		Catch ex As Exception
