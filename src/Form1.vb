@@ -257,7 +257,7 @@ Public Class Form1
 		TextBox6.SelectionStart = TextBox6.Text.Length
 	End Sub
 
-	Private Sub oCP_OnComm(ByVal sender As Object, ByVal e As DBComm.CommEventArgs) Handles _rs232.OnComm
+	Private Sub _rs232_OnComm(ByVal sender As Object, ByVal e As DBComm.CommEventArgs) Handles _rs232.OnComm
 		last_event = e.Event
 		If autolearn = True Then
 			auto_count += 1
